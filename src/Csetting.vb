@@ -346,7 +346,7 @@ Module Csetting
             Num = Num + 1
             SetLang(Num) = "Model = " & ModelList(1)
             Try
-                For Aj As Integer = 3 To Modeln
+                For Aj As Integer = 2 To Modeln - 1
 
                     Num = Num + 1
                     SetLang(Num) = "Model = " & ModelList(Aj)

@@ -1,0 +1,2 @@
+Public Class AF1
+End Class

@@ -1,0 +1,2 @@
+Public Class AF4
+End Class

@@ -1,0 +1,2 @@
+Public Class AFISP
+End Class
