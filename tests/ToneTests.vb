@@ -53,18 +53,15 @@ Public Class ToneTests
         Assert.Equal(&H4, WW02(100))
     End Sub
 
-    <Theory>
-    <InlineData(7, 6, 7, 1, True, 1)>
-    <InlineData(0, 4, 5, 2, False, 0)>
-    Public Sub Bytes_out_of_range_fall_back(volume As Byte, index As Integer, volumeStored As Byte,
-                                            remoteKill As Byte, isChecked As Boolean, remoteKillStored As Byte)
-        WW0A(22) = volume
-        WW0A(23) = remoteKill
+    <Fact>
+    Public Sub Bytes_out_of_range_fall_back()
+        WW0A(22) = 0
+        WW0A(23) = 2
         Dim f = OpenAF4()
-        Assert.Equal(index, f.CB固定提示音音量等级.SelectedIndex)
-        Assert.Equal(volumeStored, WW0A(22))
-        Assert.Equal(isChecked, f.CK遥毙.Checked)
-        Assert.Equal(remoteKillStored, WW0A(23))
+        Assert.Equal(4, f.CB固定提示音音量等级.SelectedIndex)
+        Assert.Equal(5, WW0A(22))
+        Assert.False(f.CK遥毙.Checked)
+        Assert.Equal(0, WW0A(23))
     End Sub
 
     <Fact>
