@@ -306,12 +306,14 @@ Module Csetting
         Dim Num As UInt32 = 0
         SetLang(Num) = "ModelDF= " & Modelname
         Num = Num + 1
-        ' Any code other than 0 is written as English.
+        ' Any code other than 0 and 2 is written as English.
         Select Case LangCode
             Case 0
                 SetLang(Num) = "Language = Chinese"
             Case 1
                 SetLang(Num) = "Language = English"
+            Case 2
+                SetLang(Num) = "Language = Korean"
             Case Else
                 SetLang(Num) = "Language = English"
         End Select

@@ -68,7 +68,7 @@ Public Class SettingTests
         Assert.Equal("Language = Chinese", IO.File.ReadAllLines(Ini)(1))
         f.L韩文.PerformClick()
         Assert.True(f.L韩文.Checked)
-        Assert.Equal("Language = English", IO.File.ReadAllLines(Ini)(1))
+        Assert.Equal("Language = Korean", IO.File.ReadAllLines(Ini)(1))
     End Sub
 
     <Fact>
