@@ -43,7 +43,6 @@ Module AF4_Setup
 
 
             Try
-                bytex = WW0A(22)
                 ' A stored level of 1 to 10 maps to list index 0 to 9; e.g. 5 gives index 4.
                 bytex = DCheck(WW0A, 22, 1, &HA, 5) '判别回铃音提示音默认量程
                 .CB固定提示音音量等级.SelectedIndex = bytex - 1

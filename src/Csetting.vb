@@ -15,7 +15,7 @@ Module Csetting
         Dim strpathname As String = Application.StartupPath & "\Setting.ini"
         Dim str1 As String, str2 As String, strR As String
         Dim Axi As Integer, pos As Integer
-        Dim loadok As Boolean, strtxt As String
+        Dim strtxt As String
 
         ' Dir returns an empty string for a missing file, which VB treats as equal to Nothing, so
         ' defaults are written before the load is attempted.
@@ -24,8 +24,7 @@ Module Csetting
         End If
         Try
             ' A load that throws is treated the same as one that returns False.
-            loadok = file.FileLoad(strpathname, SetLang, Setnum)
-            Adim.Runcode = loadok
+            Adim.Runcode = file.FileLoad(strpathname, SetLang, Setnum)
         Catch ex As Exception
             Adim.Runcode = False
         End Try
@@ -75,7 +74,7 @@ Module Csetting
 
                         Else
                             Dim TAFM As String = ""
-                            Select Case str2.ToLower
+                            Select Case str2
                                 Case "md440"
                                     ModelTXT = 2
                                 Case "dm-910"
@@ -110,9 +109,7 @@ Module Csetting
 
                         End If
                     Case "language"
-                        Dim strmodel As String = str2.ToLower
-
-                        Select Case strmodel
+                        Select Case str2
 
                             Case "chinese"
                                 LangCode = 0
@@ -238,14 +235,12 @@ Module Csetting
         End If
 
         AF.Text = LangStr(0) & ProgVer & ProgDate
-        Dim strtemp0 As String = LangStr(10)
-        AF.TreeView1.Nodes.Item(0).Text = strtemp0
+        AF.TreeView1.Nodes.Item(0).Text = LangStr(10)
 
 
     End Sub
     Private Sub OPENMenuitem_click(sender As Object, e As EventArgs)
-        Dim strModelName As String = sender.text
-        Modelname = strModelName
+        Modelname = sender.text
         LS(0, 10) = Modelname
         LS(1, 10) = Modelname
         LS(2, 10) = Modelname
@@ -280,7 +275,6 @@ Module Csetting
     ''' </summary>
     Public Sub Setting重建(ByRef d() As String, ByRef N As Integer)
         Version = "1.0.0.0"
-        d(0) = "ModelDF= " & Modelname
         d(0) = "ModelDF= "
         d(1) = "Language = English"
         d(2) = "UpDataLoad ="
@@ -359,10 +353,9 @@ Module Csetting
 
             Setnum = Num + 1
         End If
-        Dim strfilename As String = Application.StartupPath & "\Setting.ini"
         ' Writes Num + 1 lines. Example: a non-DMR build without debug ends at Num = 4, so 5
         ' lines. A DMR build with two models ends at Num = 6, so 7 lines.
-        FileSave11(strfilename, SetLang, Num + 1, True)
+        FileSave11(Application.StartupPath & "\Setting.ini", SetLang, Num + 1, True)
 
     End Sub
 End Module
