@@ -29,9 +29,6 @@ Module Csetting
             Adim.Runcode = False
         End Try
 
-        If Adim.Runcode = False Then
-
-        End If
         ' Reset first, so a missing or rejected Comport entry leaves it empty.
         ComportINI = ""
         Dim strline As String
@@ -171,9 +168,6 @@ Module Csetting
                                 Com可用清单(0) = ComportINI
 
                             End If
-                        Else
-
-
                         End If
 
                 End Select
