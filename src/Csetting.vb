@@ -347,8 +347,8 @@ Module Csetting
 
             Setnum = Num + 1
         End If
-        ' Writes Num + 1 lines. Example: a non-DMR build without debug ends at Num = 4, so 5
-        ' lines. A DMR build with two models ends at Num = 6, so 7 lines.
+        ' Writes Num + 1 lines. Example: a non-DMR build without debug ends at Num = 5, so 6
+        ' lines. A DMR build with two models ends at Num = 7, so 8 lines.
         FileSave11(Application.StartupPath & "\Setting.ini", SetLang, Num + 1, True)
 
     End Sub
